@@ -9,7 +9,7 @@ Public Class boxScan
         TextBox1.Focus()
     End Sub
     Sub doSendPrint()
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
         'call main form and print 
         mainFrm.Visible = True
         mainFrm.Show()
@@ -45,7 +45,7 @@ Public Class boxScan
     End Sub
 
     Private Sub printConfigButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles printConfigButton.Click
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
         'call main form
         mainFrm.Visible = True
         mainFrm.Show()
