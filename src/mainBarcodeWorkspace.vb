@@ -571,6 +571,7 @@ Public Class mainBarcodeWorkspace
     Private Sub boxScanDoPrintNow_YesNow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles boxScanDoPrintNow_YesNow.Click
         boxScanDoPrintNowPanel.Visible = False
         doPrintNow()
+        GenerateLabelsButton.Text = "Generate Labels"
     End Sub
 
     Private Sub returnToBoxScanner_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles returnToBoxScanner.LinkClicked
