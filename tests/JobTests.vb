@@ -97,17 +97,17 @@ Public Class JobTests
         Return c.R = 0 AndAlso c.G = 0 AndAlso c.B = 0
     End Function
 
-    ' The runs of black pixels on one row, as (start, width).
-    Private Shared Function BlackRuns(ByVal bmp As Bitmap, ByVal x0 As Integer, ByVal y As Integer) As List(Of Tuple(Of Integer, Integer))
+    ' The runs of black pixels on one row of a label's width, as (start, width).
+    Private Shared Function BlackRuns(ByVal bmp As Bitmap, ByVal y As Integer) As List(Of Tuple(Of Integer, Integer))
         Dim runs As New List(Of Tuple(Of Integer, Integer))
-        Dim x = x0
-        While x < x0 + 169
+        Dim x = 0
+        While x < 169
             If IsBlack(bmp.GetPixel(x, y)) Then
                 Dim s = x
-                While x < x0 + 169 AndAlso IsBlack(bmp.GetPixel(x, y))
+                While x < 169 AndAlso IsBlack(bmp.GetPixel(x, y))
                     x += 1
                 End While
-                runs.Add(Tuple.Create(s - x0, x - s))
+                runs.Add(Tuple.Create(s, x - s))
             End If
             x += 1
         End While
@@ -121,7 +121,7 @@ Public Class JobTests
         Assert.Same(ws, GlobalBarcode.mainFrm)
         Assert.True(ws.YesEffecientLabel.Visible)
         Using img = ws.Label("0001")
-            Assert.Equal(6 * 5, BlackRuns(img, 0, 15).Count)
+            Assert.Equal(6 * 5, BlackRuns(img, 15).Count)
         End Using
     End Sub
 
@@ -304,7 +304,7 @@ Public Class JobTests
         ws.boxNumber.Text = "7a"
         Generate(1, 40)
         Dim canvas As Bitmap = ws.PictureBox1.Image
-        Assert.Empty(BlackRuns(canvas, 0, 2))
+        Assert.Empty(BlackRuns(canvas, 2))
         Dim red = 0
         For x = 0 To 168
             For y = 0 To 12
@@ -321,7 +321,7 @@ Public Class JobTests
     Sub Bars_NarrowAndWide_FiveACharacter_Centred()
         Start(Scan("0007"))
         Using img = ws.Label("0007-0012")
-            Dim runs = BlackRuns(img, 0, 15)
+            Dim runs = BlackRuns(img, 15)
             Assert.Equal(11 * 5, runs.Count)
             Assert.Equal(12, runs.First.Item1)
             Assert.Equal(153, runs.Last.Item1 + runs.Last.Item2 - 1)
