@@ -254,11 +254,12 @@ Public Class JobTests
     <Fact>
     Sub Printing_OneJobASheet_TheLastOnlyWhenNumbersRemain()
         Dim pdfDir = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
-        Dim before = If(IO.Directory.Exists(pdfDir), IO.Directory.GetFiles(pdfDir).Length, 0)
+        Dim since = Date.UtcNow
         Start(Scan("0007"))
         ws.boxScanDoPrintNow_YesNow.PerformClick()
         WaitForPrinter()
-        Assert.Equal(before + 2, IO.Directory.GetFiles(pdfDir).Length)
+        ' Counted by time, as cups-pdf may write over a file of an earlier job of the same number.
+        Assert.Equal(2, IO.Directory.GetFiles(pdfDir).Count(Function(f) IO.File.GetLastWriteTimeUtc(f) >= since))
     End Sub
 
     <Fact>
