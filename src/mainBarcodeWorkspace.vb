@@ -250,6 +250,7 @@ Public Class mainBarcodeWorkspace
 
     'Carry out steps to print labels to the printer
     Public Sub doPrintNow()
+        If Not IsNumeric(bcStart.Text) Or Not IsNumeric(bcEnd.Text) Then Exit Sub 'Nothing to generate from a start or end that is not a number
         curPage = 0
 
         ' While this text is showing, a click that gets through DoEvents is treated as a cancel
@@ -585,12 +586,12 @@ Public Class mainBarcodeWorkspace
 
     ''' <summary>
     ''' Pages = (end − start + 1) / per-sheet count, rounded to two decimals. Any fractional part
-    ''' marks the range as not efficient. Non-numeric text in either field makes the implicit
-    ''' conversion throw.
+    ''' marks the range as not efficient. Non-numeric text in either field leaves the figures as
+    ''' they are.
     ''' </summary>
     Public Sub calculatePages()
-        'Exit this sub if bcStart or bcEnd fields are infact empty
-        If bcStart.Text.Length < 1 Or bcStart.Text.Length < 1 Or String.IsNullOrEmpty(bcEnd.Text) Or String.IsNullOrEmpty(bcStart.Text) Then
+        'Exit this sub if bcStart or bcEnd fields are infact empty, or not numbers
+        If bcStart.Text.Length < 1 Or bcStart.Text.Length < 1 Or String.IsNullOrEmpty(bcEnd.Text) Or String.IsNullOrEmpty(bcStart.Text) Or Not IsNumeric(bcStart.Text) Or Not IsNumeric(bcEnd.Text) Then
             Exit Sub
         End If
         Dim labelPageDivider As Integer = 40

@@ -219,6 +219,10 @@ Public Class JobTests
         Assert.False(ws.NotEffecientLabel.Visible)
         ws.bcEnd.Text = ""
         Assert.Equal("2 label pages", ws.pageUsageLabel.Text)
+        ws.bcEnd.Text = "8a"
+        Assert.Equal("2 label pages", ws.pageUsageLabel.Text)
+        ws.GenerateLabelsButton.PerformClick()
+        Assert.Equal("Generate Labels", ws.GenerateLabelsButton.Text)
     End Sub
 
     <Fact>
