@@ -257,9 +257,9 @@ Public Class mainBarcodeWorkspace
         ' request by GenerateLabelsButton_Click.
         GenerateLabelsButton.Text = "Cancel Generation"
         If boxNumber.Enabled = True Then
-            totalPages = (CInt(bcEnd.Text) - (CInt(bcStart.Text) + 1)) / 40
+            totalPages = Math.Ceiling((CInt(bcEnd.Text) - CInt(bcStart.Text) + 1) / 40)
         Else
-            totalPages = (CInt(bcEnd.Text) - (CInt(bcStart.Text) + 1)) / 80
+            totalPages = Math.Ceiling((CInt(bcEnd.Text) - CInt(bcStart.Text) + 1) / 80)
         End If
         ToolStrip_StatusLabel.Text = "Generating barcodes..." 'Update process
         'Barcode calculation starts here.
@@ -459,6 +459,7 @@ Public Class mainBarcodeWorkspace
             Next
         End If
         ' Sends the last sheet, which may be only partly filled.
+        curPage = curPage + 1
         If printLabels.Checked = True Then
             ToolStrip_StatusLabel.Text = "Printing Label Page " & curPage & " (" & Math.Round(curPage / totalPages * 100, 0) & "%)..." 'Update process
             Me.Refresh()

@@ -168,7 +168,7 @@ Public Class JobTests
         ws.boxNumber.Text = "7"
         Generate(1, 80)
         Assert.Equal("Finished (idle)", ws.ToolStrip_StatusLabel.Text)
-        Assert.Equal(1, ws.curPage)
+        Assert.Equal(2, ws.curPage)
         AssertLabelAt(0, 0, "0007-0041")
         AssertLabelAt(199, 0, "0007-0041")
         AssertLabelAt(395, 0, "0007-0061")
@@ -181,7 +181,7 @@ Public Class JobTests
         Start(AddressOf BoxLabels)
         Generate(1, 80)
         Assert.Equal("Finished (idle)", ws.ToolStrip_StatusLabel.Text)
-        Assert.Equal(0, ws.curPage)
+        Assert.Equal(1, ws.curPage)
         AssertLabelAt(0, 0, "0001")
         AssertLabelAt(198, 0, "0021")
         AssertLabelAt(395, 0, "0041")
