@@ -307,7 +307,7 @@ Public Class mainBarcodeWorkspace
                     Exit Sub
                 End If
 
-                ToolStrip_StatusLabel.Text = "Generating Barcodes " & curBarcodeNumber & " (" & Math.Round(curBarcodeNumber / CInt(bcEnd.Text) * 100, 0) & "%)..." 'Update process
+                ToolStrip_StatusLabel.Text = "Generating Barcodes " & curBarcodeNumber & " (" & Math.Round((curBarcodeNumber - CInt(bcStart.Text) + 1) / (CInt(bcEnd.Text) - CInt(bcStart.Text) + 1) * 100, 0) & "%)..." 'Update process
                 ' Both parts are zero-padded to four digits, e.g. box "7" and number 12 give
                 ' "0007-0012". Text of four or more digits is used as it is; an empty box field
                 ' leaves strBox as "0".
@@ -395,7 +395,7 @@ Public Class mainBarcodeWorkspace
                     Exit Sub
                 End If
 
-                ToolStrip_StatusLabel.Text = "Generating Barcodes " & curBarcodeNumber & " (" & Math.Round(curBarcodeNumber / CInt(bcEnd.Text) * 100, 0) & "%)..." 'Update process
+                ToolStrip_StatusLabel.Text = "Generating Barcodes " & curBarcodeNumber & " (" & Math.Round((curBarcodeNumber - CInt(bcStart.Text) + 1) / (CInt(bcEnd.Text) - CInt(bcStart.Text) + 1) * 100, 0) & "%)..." 'Update process
                 Dim strDoc As String = "0"
                 If (Len(CStr(curBarcodeNumber)) < 4) Then
                     Select Case (4 - Len(CStr(curBarcodeNumber))) - 1
