@@ -286,6 +286,7 @@ Public Class mainBarcodeWorkspace
                     'Cancel printing task
                     doCancel = False
                     ToolStrip_StatusLabel.Text = "Generation Cancelled!"
+                    printingProgressBar.Visible = False
                     ' In document mode a cancel replaces the preview with a notice; in box mode it
                     ' only updates the status text.
                     gfxTemp.Clear(Drawing.Color.White)
@@ -392,6 +393,7 @@ Public Class mainBarcodeWorkspace
                     'Cancel printing task
                     doCancel = False
                     ToolStrip_StatusLabel.Text = "Generation Cancelled!"
+                    printingProgressBar.Visible = False
                     Exit Sub
                 End If
 
@@ -572,6 +574,7 @@ Public Class mainBarcodeWorkspace
 
     Private Sub boxScanDoPrintNow_YesNow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles boxScanDoPrintNow_YesNow.Click
         boxScanDoPrintNowPanel.Visible = False
+        printFromClick = False 'A run from this prompt counts down, however the previous run ended
         doPrintNow()
         GenerateLabelsButton.Text = "Generate Labels"
     End Sub
