@@ -580,6 +580,7 @@ Public Class mainBarcodeWorkspace
     End Sub
 
     Private Sub returnToBoxScanner_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles returnToBoxScanner.LinkClicked
+        returnTimer = 15
         returnToBoxScanTimer.Stop()
         returnToBoxScanPanel.Visible = False
         Me.Hide()
