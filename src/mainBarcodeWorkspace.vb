@@ -346,6 +346,7 @@ Public Class mainBarcodeWorkspace
                 ' number yields a pair.
                 xLoc += 199 'Do the same thing but for the following barcode.
                 gfxTemp.DrawImage(bcImage, New Drawing.PointF(xLoc, yLoc)) 'Draw image on to the temporary canvas
+                bcImage.Dispose()
                 yLoc += 48
                 xLoc = xLocInitial
                 ' After 20 rows the first column pair is full, and drawing continues in the second
@@ -414,6 +415,7 @@ Public Class mainBarcodeWorkspace
                 bcString = strDoc
                 bcImage = New Drawing.Bitmap(GenerateBarcodeImage(169, 48, bcString)) 'Generate barcode image and create bitmap instance
                 gfxTemp.DrawImage(bcImage, New Drawing.PointF(xLoc, yLoc)) 'Draw image on to the temporary canvas
+                bcImage.Dispose()
                 yLoc += 48 'Increase y by 48 to move to the next row
                 xLoc = xLocInitial
                 ' Box mode uses four single columns at x = 0, 198, 395 and 592. With 20 labels
