@@ -608,9 +608,9 @@ Public Class mainBarcodeWorkspace
         pageUsageLabel.Text = estimatedTotalPageAmount & " label pages"
 
         'Calculate whether or not the estimated total page usage is efficient or not
-        If estimatedTotalPageAmount.ToString.Contains(".") Then
+        If estimatedTotalPageAmount.ToString(Globalization.CultureInfo.InvariantCulture).Contains(".") Then
             'Calculate percentage
-            Dim correctPageUsage As Double = estimatedTotalPageAmount.ToString.Split(".")(1)
+            Dim correctPageUsage As Double = estimatedTotalPageAmount.ToString(Globalization.CultureInfo.InvariantCulture).Split(".")(1)
             If correctPageUsage > 0 Then
                 'Set page usage fields indicating that page usage is inefficient, and what total the person should ideally be using.
                 NotEffecientLabel.Visible = True
@@ -620,7 +620,7 @@ Public Class mainBarcodeWorkspace
                 ' 1 numbers is a multiple, so the scan always stops inside bridator range.
                 Dim usageSuggestionPrevious As Integer = 0
                 For usageSuggestionPrevious = bcEnd.Text To bcEnd.Text + labelPageDivider
-                    Dim testNumber As String = Math.Round(((usageSuggestionPrevious - bcStart.Text) + 1) / labelPageDivider, 2)
+                    Dim testNumber As String = Math.Round(((usageSuggestionPrevious - bcStart.Text) + 1) / labelPageDivider, 2).ToString(Globalization.CultureInfo.InvariantCulture)
                     If testNumber.Split(".").Length = 1 Then
                         Exit For
                     End If
@@ -629,7 +629,7 @@ Public Class mainBarcodeWorkspace
                 ' Starts one sheet below the end number and finds the lower whole-sheet end. For
                 ' the same example it finds 80, so the label reads "Use 80 or 120".
                 For usageSuggestionNext = (bcEnd.Text - labelPageDivider) + 1 To bcEnd.Text + labelPageDivider
-                    Dim testNumber As String = Math.Round(((usageSuggestionNext - bcStart.Text) + 1) / labelPageDivider, 2)
+                    Dim testNumber As String = Math.Round(((usageSuggestionNext - bcStart.Text) + 1) / labelPageDivider, 2).ToString(Globalization.CultureInfo.InvariantCulture)
                     If testNumber.Split(".").Length = 1 Then
                         Exit For
                     End If
