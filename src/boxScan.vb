@@ -33,7 +33,7 @@ Public Class boxScan
 
                 ' Longer scans offer their first four characters, e.g. "AB12X9" becomes "AB12"; No
                 ' clears the box.
-                If MsgBox("Did you accidently scan a document instead of a box?" & vbCr & vbCr & "Would you like to use the automatically detected box #" & Strings.Left(TextBox1.Text, 4) & "?", MsgBoxStyle.Critical Or MsgBoxStyle.YesNo Or MsgBoxStyle.Question, Me.Text) = MsgBoxResult.Yes Then
+                If MsgBox("Did you accidently scan a document instead of a box?" & vbCr & vbCr & "Would you like to use the automatically detected box #" & Strings.Left(TextBox1.Text, 4) & "?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, Me.Text) = MsgBoxResult.Yes Then
                     TextBox1.Text = Strings.Left(TextBox1.Text, 4)
                     doSendPrint()
                 Else
