@@ -177,12 +177,11 @@ Public Class mainBarcodeWorkspace
                     Dim symbolEncoding As String = _encoding(bcCurrentSymbol).ToString
                     For symbolIndex As Short = 0 To symbolEncoding.Length - 1
                         Dim bcSymbol1 As String = symbolEncoding.Substring(symbolIndex, 1)
-                        ' 31 matches _barHeight.
-                        gfx.FillRectangle(getBCSymbolColor(bcSymbol1), nextXPixelLocation, YPixelLocation, getBCSymbolWidth(bcSymbol1), 31) 'Black for bars....white brush for spaces
+                        gfx.FillRectangle(getBCSymbolColor(bcSymbol1), nextXPixelLocation, YPixelLocation, getBCSymbolWidth(bcSymbol1), _barHeight) 'Black for bars....white brush for spaces
                         nextXPixelLocation += getBCSymbolWidth(bcSymbol1)
 
                     Next
-                    gfx.FillRectangle(getBCSymbolColor("w"), nextXPixelLocation, YPixelLocation, getBCSymbolWidth("w"), 31) 'Draw white space buffer zone
+                    gfx.FillRectangle(getBCSymbolColor("w"), nextXPixelLocation, YPixelLocation, getBCSymbolWidth("w"), _barHeight) 'Draw white space buffer zone
                     nextXPixelLocation += getBCSymbolWidth("w")
 
                 Else
