@@ -105,7 +105,6 @@ Public Class mainBarcodeWorkspace
     ''' </summary>
     Protected Overridable Function GenerateBarcodeImage(ByVal imageWidth As Short, ByVal imageHeight As Short, ByVal Code As String) As IO.MemoryStream
         Dim barcodeBitmap As New Drawing.Bitmap(imageWidth, imageHeight, Drawing.Imaging.PixelFormat.Format32bppArgb)
-        Dim barcodeRectangle As New Drawing.Rectangle(0, 0, imageWidth, imageHeight)
 
         Dim bcString As String
         Dim codecInfo As Drawing.Imaging.ImageCodecInfo
@@ -214,8 +213,7 @@ Public Class mainBarcodeWorkspace
     ''' description.
     ''' </summary>
     Protected Overridable Function FindCodecInfo(ByVal codec As String) As System.Drawing.Imaging.ImageCodecInfo
-        Dim codecEnum() As Drawing.Imaging.ImageCodecInfo = Drawing.Imaging.ImageCodecInfo.GetImageEncoders
-        For Each codecInfo As Drawing.Imaging.ImageCodecInfo In codecEnum
+        For Each codecInfo As Drawing.Imaging.ImageCodecInfo In Drawing.Imaging.ImageCodecInfo.GetImageEncoders
             If codecInfo.FormatDescription.Equals(codec) Then
                 Return codecInfo
             End If
@@ -263,8 +261,7 @@ Public Class mainBarcodeWorkspace
         ToolStrip_StatusLabel.Text = "Generating barcodes..." 'Update process
         'Barcode calculation starts here.
         If NotEffecientLabel.Visible = True Then
-            Dim mYNQ As MsgBoxResult = MsgBox("It appears this label printing session isn't effecient!" & vbCr & vbCr & "Are you sure you would like to continue?", MsgBoxStyle.Information + MsgBoxStyle.YesNo, Me.Text)
-            If mYNQ = MsgBoxResult.No Then
+            If MsgBox("It appears this label printing session isn't effecient!" & vbCr & vbCr & "Are you sure you would like to continue?", MsgBoxStyle.Information + MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then
                 Exit Sub
             End If
         End If
