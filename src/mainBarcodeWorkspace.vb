@@ -158,8 +158,8 @@ Public Class mainBarcodeWorkspace
                     'Proccess symbol
                     Dim symbolEncoding As String = _encoding(bcCurrentSymbol).ToString
                     For symbolIndex As Short = 0 To symbolEncoding.Length - 1
-                        Dim bcSymbol1 As String = symbolEncoding.Substring(symbolIndex, 1)
-                        nextXPixelLocation += getBCSymbolWidth(bcSymbol1)
+                        Dim bcSymbol As String = symbolEncoding.Substring(symbolIndex, 1)
+                        nextXPixelLocation += getBCSymbolWidth(bcSymbol)
                     Next
                     nextXPixelLocation += getBCSymbolWidth("w") 'Add white space buffer zone
                 End If
@@ -175,9 +175,9 @@ Public Class mainBarcodeWorkspace
                     'Proccess symbol
                     Dim symbolEncoding As String = _encoding(bcCurrentSymbol).ToString
                     For symbolIndex As Short = 0 To symbolEncoding.Length - 1
-                        Dim bcSymbol1 As String = symbolEncoding.Substring(symbolIndex, 1)
-                        gfx.FillRectangle(getBCSymbolColor(bcSymbol1), nextXPixelLocation, YPixelLocation, getBCSymbolWidth(bcSymbol1), _barHeight) 'Black for bars....white brush for spaces
-                        nextXPixelLocation += getBCSymbolWidth(bcSymbol1)
+                        Dim bcSymbol As String = symbolEncoding.Substring(symbolIndex, 1)
+                        gfx.FillRectangle(getBCSymbolColor(bcSymbol), nextXPixelLocation, YPixelLocation, getBCSymbolWidth(bcSymbol), _barHeight) 'Black for bars....white brush for spaces
+                        nextXPixelLocation += getBCSymbolWidth(bcSymbol)
 
                     Next
                     gfx.FillRectangle(getBCSymbolColor("w"), nextXPixelLocation, YPixelLocation, getBCSymbolWidth("w"), _barHeight) 'Draw white space buffer zone
