@@ -614,23 +614,23 @@ Public Class mainBarcodeWorkspace
                 ' Scans upward from the end number for the first count that fills whole sheets.
                 ' Example: 1 to 90 with 40 per sheet finds 120. One value in any span of divider +
                 ' 1 numbers is a multiple, so the scan always stops inside bridator range.
-                Dim usageSuggestionPrevious As Integer = 0
-                For usageSuggestionPrevious = bcEnd.Text To bcEnd.Text + labelPageDivider
-                    Dim testNumber As String = Math.Round(((usageSuggestionPrevious - bcStart.Text) + 1) / labelPageDivider, 2).ToString(Globalization.CultureInfo.InvariantCulture)
-                    If testNumber.Split(".").Length = 1 Then
-                        Exit For
-                    End If
-                Next
                 Dim usageSuggestionNext As Integer = 0
-                ' Starts one sheet below the end number and finds the lower whole-sheet end. For
-                ' the same example it finds 80, so the label reads "Use 80 or 120".
-                For usageSuggestionNext = (bcEnd.Text - labelPageDivider) + 1 To bcEnd.Text + labelPageDivider
+                For usageSuggestionNext = bcEnd.Text To bcEnd.Text + labelPageDivider
                     Dim testNumber As String = Math.Round(((usageSuggestionNext - bcStart.Text) + 1) / labelPageDivider, 2).ToString(Globalization.CultureInfo.InvariantCulture)
                     If testNumber.Split(".").Length = 1 Then
                         Exit For
                     End If
                 Next
-                NotEffecientLabel.Text = "Not Effecient (Use " & usageSuggestionNext & " or " & usageSuggestionPrevious & " instead)"
+                Dim usageSuggestionPrevious As Integer = 0
+                ' Starts one sheet below the end number and finds the lower whole-sheet end. For
+                ' the same example it finds 80, so the label reads "Use 80 or 120".
+                For usageSuggestionPrevious = (bcEnd.Text - labelPageDivider) + 1 To bcEnd.Text + labelPageDivider
+                    Dim testNumber As String = Math.Round(((usageSuggestionPrevious - bcStart.Text) + 1) / labelPageDivider, 2).ToString(Globalization.CultureInfo.InvariantCulture)
+                    If testNumber.Split(".").Length = 1 Then
+                        Exit For
+                    End If
+                Next
+                NotEffecientLabel.Text = "Not Effecient (Use " & usageSuggestionPrevious & " or " & usageSuggestionNext & " instead)"
             Else
                 'Set page usage fields indicating the current page usage is infact efficient
                 NotEffecientLabel.Visible = False
