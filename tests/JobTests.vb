@@ -11,7 +11,7 @@ Friend Class Workspace
 End Class
 
 ''' <summary>
-''' One test a job of ../shared/JOBS.md, then the rules they rest on. Each test starts the workspace as
+''' One test a job the program offers, then the rules they rest on. Each test starts the workspace as
 ''' the program does: its Load opens the box scan prompt modally, and a timer answers it as a person would.
 ''' </summary>
 Public Class JobTests
